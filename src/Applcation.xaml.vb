@@ -90,6 +90,11 @@ Partial Public Class Application
 		shellBootstrapper.Run()
 	End Sub
 
+	Protected Overrides Sub OnExit(e As ExitEventArgs)
+		DisposeLogging()
+		MyBase.OnExit(e)
+	End Sub
+
 #End Region 'Methods
 
 End Class

@@ -19,6 +19,10 @@ Public Class Bootstrapper
 
 #Region "Overrides"
 
+	Protected Overrides Function CreateLogger() As Prism.Logging.ILoggerFacade
+		Return New Logging.EnterpriseLibraryLoggerAdapter()
+	End Function
+
 	Protected Overrides Function CreateShell() As DependencyObject
 		' Resolving through the locator lets Unity inject the shell window's constructor
 		' dependencies.
