@@ -17,9 +17,6 @@ Namespace Prism.Logging
 
 	Public Enum Category
 		Debug
-		Exception
-		Info
-		Warn
 	End Enum
 
 	Public Enum Priority
