@@ -38,9 +38,8 @@ Public Class Bootstrapper
 	End Sub
 
 	Protected Overrides Function CreateModuleCatalog() As IModuleCatalog
-		' This relative path resolves against the current working directory, which may differ
-		' from the executable's folder.
-		Return New DirectoryModuleCatalog() With {.ModulePath = ".\Modules"}
+		' The Modules folder beside the executable, whatever the current working directory.
+		Return New DirectoryModuleCatalog() With {.ModulePath = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Modules")}
 	End Function
 
 	Protected Overrides Sub ConfigureContainer()

@@ -33,6 +33,20 @@ Public Class BootstrapperTests
 		Assert.Contains("Bootstrapper sequence completed.", listener.Text.ToString())
 	End Sub
 
+	<Fact>
+	Public Sub Run_LooksForModulesBesideTheExecutableWhateverTheWorkingDirectory()
+		Dim workingDirectory = Environment.CurrentDirectory
+		Environment.CurrentDirectory = IO.Path.GetTempPath()
+		Try
+			Dim catalog = TestBootstrapper.RunContainer().Resolve(Of Prism.Modularity.IModuleCatalog)()
+
+			Dim modulePath = IO.Path.GetFullPath(DirectCast(catalog, Prism.Modularity.DirectoryModuleCatalog).ModulePath)
+			Assert.Equal(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Modules"), modulePath)
+		Finally
+			Environment.CurrentDirectory = workingDirectory
+		End Try
+	End Sub
+
 	Private Class StringTraceListener
 		Inherits TraceListener
 
