@@ -15,16 +15,16 @@ Partial Public Class Application
 	Private Const ERROR_SHARING_VIOLATION As Long = 32
 	Private Const ERROR_LOCK_VIOLATION As Long = 33
 
-	Private ReadOnly _listener1 As ObservableEventListener
-	Private ReadOnly _listener2 As ObservableEventListener
+	Private ReadOnly _consoleListener As ObservableEventListener
+	Private ReadOnly _fileListener As ObservableEventListener
 
 #End Region 'Private Variables
 
 #Region "Constructors"
 
 	Public Sub New()
-		_listener1 = New ObservableEventListener
-		_listener2 = New ObservableEventListener
+		_consoleListener = New ObservableEventListener
+		_fileListener = New ObservableEventListener
 		' Logging is set up in the constructor so the Startup event raised in OnStartup is
 		' already captured.
 		ConfigureLogging()
@@ -36,20 +36,20 @@ Partial Public Class Application
 
 	Private Sub ConfigureLogging()
 		If Debugger.IsAttached Then
-			_listener1.EnableEvents(EvdeliaStrikeRiskEventSource.Log, EventLevel.LogAlways, CType(12L, EventKeywords))
-			ConsoleLog.LogToConsole(_listener1)
+			_consoleListener.EnableEvents(EvdeliaStrikeRiskEventSource.Log, EventLevel.LogAlways, CType(12L, EventKeywords))
+			ConsoleLog.LogToConsole(_consoleListener)
 		End If
 
 		' The file listener uses the same level and keyword mask as the console listener, so
 		' both receive the same events.
-		_listener2.EnableEvents(EvdeliaStrikeRiskEventSource.Log, EventLevel.LogAlways, CType(12L, EventKeywords))
+		_fileListener.EnableEvents(EvdeliaStrikeRiskEventSource.Log, EventLevel.LogAlways, CType(12L, EventKeywords))
 		Dim logFile As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "Evdelia", "StrikeRisk.log")
 		Dim i As Integer = 1
 		' Tries StrikeRisk_1.log, StrikeRisk_2.log and so on until a file opens; any other
 		' error is rethrown and stops startup.
 		Do
 			Try
-				RollingFlatFileLog.LogToRollingFlatFile(_listener2, logFile, 5000, "dd-MM-yyyy", RollFileExistsBehavior.Increment, RollInterval.Week, New JsonEventTextFormatter(EventTextFormatting.Indented), 4)
+				RollingFlatFileLog.LogToRollingFlatFile(_fileListener, logFile, 5000, "dd-MM-yyyy", RollFileExistsBehavior.Increment, RollInterval.Week, New JsonEventTextFormatter(EventTextFormatting.Indented), 4)
 				Exit Do
 			Catch ex As Exception
 				' The low 16 bits of HResult carry the Win32 error code; a sharing or lock
@@ -67,10 +67,10 @@ Partial Public Class Application
 
 	Private Sub DisposeLogging()
 		Try
-			_listener1.DisableEvents(EvdeliaStrikeRiskEventSource.Log)
-			_listener1.Dispose()
-			_listener2.DisableEvents(EvdeliaStrikeRiskEventSource.Log)
-			_listener2.Dispose()
+			_consoleListener.DisableEvents(EvdeliaStrikeRiskEventSource.Log)
+			_consoleListener.Dispose()
+			_fileListener.DisableEvents(EvdeliaStrikeRiskEventSource.Log)
+			_fileListener.Dispose()
 		Catch ex As Exception
 			' One time exit so we don't care about this exception don't log it as it won't get out
 		End Try
