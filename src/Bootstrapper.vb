@@ -95,13 +95,11 @@ Public Class Bootstrapper
 			commandLineArgs = domainSetup.ActivationArguments.ActivationData
 		End If
 
-		Dim clad = New CommandLineArguments(commandLineArgs)
-		Container.RegisterInstance(Of ICommandLineArguments)(clad)
+		Container.RegisterInstance(Of ICommandLineArguments)(New CommandLineArguments(commandLineArgs))
 
 		' The singleton registration means every later consumer sees this ShellStrings
 		' manager.
-		Dim resourceManager = Container.Resolve(Of IResourceManagerService)()
-		resourceManager.RegisterManager("ShellStrings", Resources.ShellStrings.ResourceManager)
+		Container.Resolve(Of IResourceManagerService)().RegisterManager("ShellStrings", Resources.ShellStrings.ResourceManager)
 	End Sub
 
 #End Region 'Overrides
